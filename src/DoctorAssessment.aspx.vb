@@ -165,6 +165,12 @@ Partial Public Class PAssessment_DoctorAssessment
 
     Protected Sub grdAssesment_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles grdAssesment.PageIndexChanging
         grdAssesment.PageIndex = e.NewPageIndex
-        FillGrid(Request("pt_no"))
+        FillGrid(txtPatientID.Value.Trim)
+    End Sub
+
+    Protected Sub btPatient_ServerClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles btPatient.ServerClick
+        If SearchPatient() Then
+            FillGrid(txtPatientID.Value.Trim)
+        End If
     End Sub
 End Class
