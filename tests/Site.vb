@@ -1,0 +1,83 @@
+''' <summary>
+''' The page as the start command serves it, and the database behind it, for tests that put in
+''' their own rows.
+''' </summary>
+Public Module Site
+    Public Const PageUrl As String = "http://127.0.0.1:8080/PAssessment/DoctorAssessment.aspx"
+    Private Const ConnectionString As String = "Server=127.0.0.1;Port=3307;Database=cas;User ID=cas;Password=cas"
+    Private ReadOnly Client As New HttpClient(New HttpClientHandler With {.AllowAutoRedirect = False})
+    Private ReadOnly Random As New Random
+
+    Public Function GetPage(ByVal query As String) As String
+        Return Client.GetStringAsync(PageUrl & query).Result
+    End Function
+
+    ''' <summary>
+    ''' Posts the page back as the browser does: the hidden state fields of the last answer (a page
+    ''' or a partial update) and the given fields. With asyncTarget set ("panel|control"), it is a
+    ''' partial postback, as the script manager sends it.
+    ''' </summary>
+    Public Function PostBack(ByVal query As String, ByVal last As String, ByVal fields As Dictionary(Of String, String), Optional ByVal asyncTarget As String = Nothing) As HttpResponseMessage
+        Dim form As New Dictionary(Of String, String)
+        For Each m As Match In Regex.Matches(last, "name=""(__\w+)""[^>]*value=""([^""]*)""|\|hiddenField\|(__\w+)\|([^|]*)\|")
+            form(m.Groups(1).Value & m.Groups(3).Value) = System.Web.HttpUtility.HtmlDecode(m.Groups(2).Value & m.Groups(4).Value)
+        Next
+        For Each field In fields
+            form(field.Key) = field.Value
+        Next
+        Dim request As New HttpRequestMessage(HttpMethod.Post, PageUrl & query) With {.Content = New FormUrlEncodedContent(form)}
+        If asyncTarget IsNot Nothing Then
+            form("ScriptManager1") = asyncTarget
+            form("__ASYNCPOST") = "true"
+            request.Content = New FormUrlEncodedContent(form)
+            request.Headers.Add("X-MicrosoftAjax", "Delta=true")
+        End If
+        Return Client.SendAsync(request).Result
+    End Function
+
+    Public Function Body(ByVal response As HttpResponseMessage) As String
+        Return response.Content.ReadAsStringAsync().Result
+    End Function
+
+    Public Sub Execute(ByVal sql As String, ParamArray ByVal values As Object())
+        Using connection As New MySqlConnection(ConnectionString)
+            connection.Open()
+            Using command As New MySqlCommand(sql, connection)
+                For i As Integer = 0 To values.Length - 1
+                    command.Parameters.AddWithValue("@" & i, values(i))
+                Next
+                command.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A new patient with a number of its own, and the rows that patients and assessments refer to.
+    ''' </summary>
+    Public Function NewPatient(ByVal dateOfBirth As Date) As String
+        Execute("INSERT IGNORE INTO SALUTATION VALUES ('MR', 'Mr.'); INSERT IGNORE INTO PATIENTTYPE VALUES ('GEN', 'General'); " &
+                "INSERT IGNORE INTO DOCTOR VALUES ('D1', 'Jane Doe'); INSERT IGNORE INTO REASON VALUES ('R1', 'Fever'); " &
+                "INSERT IGNORE INTO INSURANCE VALUES ('I1', 'Self pay')")
+        Dim number As String
+        SyncLock Random
+            number = "0" & Random.Next(100000000, 999999999).ToString
+        End SyncLock
+        Execute("INSERT INTO PATIENT VALUES (@0, 'MR', 'John Smith', @1, 'Male', 'S/O Peter Smith', '5550100', 'GEN')", number, dateOfBirth)
+        Return number
+    End Function
+
+    Public Sub AddAssessment(ByVal patient As String, ByVal assessmentNo As String, ByVal ipNo As String, ByVal added As Date, ByVal status As String)
+        Execute("INSERT INTO PASSESSMENT (PAC_ASSMENTNO, PT_NO, IP_NO, PAD_ADDDATE, PAD_ASMTDATE, DOC_CODE, RSC_CODE, INC_CODE, PAC_STATUS) " &
+                "VALUES (@0, @1, @2, @3, @3, 'D1', 'R1', 'I1', @4)", assessmentNo, patient, ipNo, added, status)
+    End Sub
+
+    Public Function PanCode(ByVal assessmentNo As String) As String
+        Using connection As New MySqlConnection(ConnectionString)
+            connection.Open()
+            Using command As New MySqlCommand("SELECT PAN_CODE FROM PASSESSMENT WHERE PAC_ASSMENTNO = @0", connection)
+                command.Parameters.AddWithValue("@0", assessmentNo)
+                Return command.ExecuteScalar().ToString
+            End Using
+        End Using
+    End Function
+End Module
