@@ -13,12 +13,12 @@ Public Module Site
     End Function
 
     ''' <summary>
-    ''' Posts the page back as the browser does: the hidden state fields of the last answer (a page
-    ''' or a partial update) and the given fields. With asyncTarget set ("panel|control"), it is a
-    ''' partial postback, as the script manager sends it.
+    ''' Posts the page back as the script manager does, a partial postback of target
+    ''' ("panel|control"): the hidden state fields of the last answer (a page or a partial update)
+    ''' and the given fields.
     ''' </summary>
-    Public Function PostBack(ByVal query As String, ByVal last As String, ByVal fields As Dictionary(Of String, String), Optional ByVal asyncTarget As String = Nothing) As HttpResponseMessage
-        Dim form As New Dictionary(Of String, String)
+    Public Function PostBack(ByVal query As String, ByVal last As String, ByVal fields As Dictionary(Of String, String), ByVal target As String) As HttpResponseMessage
+        Dim form As New Dictionary(Of String, String) From {{"ScriptManager1", target}, {"__ASYNCPOST", "true"}}
         For Each m As Match In Regex.Matches(last, "name=""(__\w+)""[^>]*value=""([^""]*)""|\|hiddenField\|(__\w+)\|([^|]*)\|")
             form(m.Groups(1).Value & m.Groups(3).Value) = System.Web.HttpUtility.HtmlDecode(m.Groups(2).Value & m.Groups(4).Value)
         Next
@@ -26,12 +26,7 @@ Public Module Site
             form(field.Key) = field.Value
         Next
         Dim request As New HttpRequestMessage(HttpMethod.Post, PageUrl & query) With {.Content = New FormUrlEncodedContent(form)}
-        If asyncTarget IsNot Nothing Then
-            form("ScriptManager1") = asyncTarget
-            form("__ASYNCPOST") = "true"
-            request.Content = New FormUrlEncodedContent(form)
-            request.Headers.Add("X-MicrosoftAjax", "Delta=true")
-        End If
+        request.Headers.Add("X-MicrosoftAjax", "Delta=true")
         Return Client.SendAsync(request).Result
     End Function
 
