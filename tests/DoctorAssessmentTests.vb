@@ -76,18 +76,18 @@ Public Class DoctorAssessmentTests
     Public Sub Job3_ATypedShortNumber_FindsTheStoredPatient_AndAnEmptyBoxIsWarned()
         Dim patient As String = NewPatient(New Date(1980, 5, 1))
         AddAssessment(patient, patient & "-A", "", Today.AddDays(-3), "P")
-        Dim answer As String = Body(PostBack("", GetPage(""), Fields("txtPatientID", patient.TrimStart("0"c), "btPatient", ""), "updPanel1|btPatient"))
+        Dim answer As String = PostBack("", GetPage(""), Fields("txtPatientID", patient.TrimStart("0"c), "btPatient", ""), "updPanel1|btPatient")
         Assert.Contains("$('#txtPatientID').val('" & patient & "');", answer)
         Assert.Contains(">John Smith</label>", answer)
         Assert.Contains(">" & patient & "-A</td>", answer)
-        answer = Body(PostBack("", GetPage(""), Fields("txtPatientID", "", "btPatient", ""), "updPanel1|btPatient"))
+        answer = PostBack("", GetPage(""), Fields("txtPatientID", "", "btPatient", ""), "updPanel1|btPatient")
         Assert.Contains("ShowError('Warning','Enter Patient No.');", answer)
     End Sub
 
     <Fact>
     Public Sub Job3_ATypedNumberReachesTheQueryAsAValue()
         NewPatient(New Date(1980, 5, 1))
-        Dim answer As String = Body(PostBack("", GetPage(""), Fields("txtPatientID", "1' OR '1'='1", "btPatient", ""), "updPanel1|btPatient"))
+        Dim answer As String = PostBack("", GetPage(""), Fields("txtPatientID", "1' OR '1'='1", "btPatient", ""), "updPanel1|btPatient")
         Assert.Contains("ShowError('Warning','No Patient Found in given Patient No.');", answer)
         Assert.DoesNotContain("John Smith", answer)
     End Sub
@@ -95,7 +95,7 @@ Public Class DoctorAssessmentTests
     <Fact>
     Public Sub Job4_PageTwoOfElevenAssessments_ListsTheEleventh()
         Dim patient As String = PatientWithElevenAssessments()
-        Dim answer As String = Body(PostBack("?pt_no=" & patient, GetPage("?pt_no=" & patient), Fields("__EVENTTARGET", "grdAssesment", "__EVENTARGUMENT", "Page$2"), "UpdaView|grdAssesment"))
+        Dim answer As String = PostBack("?pt_no=" & patient, GetPage("?pt_no=" & patient), Fields("__EVENTTARGET", "grdAssesment", "__EVENTARGUMENT", "Page$2"), "UpdaView|grdAssesment")
         Assert.Contains(">" & patient & "-1</td>", answer)
         Assert.DoesNotContain(">" & patient & "-11</td>", answer)
     End Sub
@@ -103,8 +103,8 @@ Public Class DoctorAssessmentTests
     <Fact>
     Public Sub Job4_PagingAfterATypedSearch_ListsTheSamePatient()
         Dim patient As String = PatientWithElevenAssessments()
-        Dim found As String = Body(PostBack("", GetPage(""), Fields("txtPatientID", patient, "btPatient", ""), "updPanel1|btPatient"))
-        Dim answer As String = Body(PostBack("", found, Fields("txtPatientID", patient, "__EVENTTARGET", "grdAssesment", "__EVENTARGUMENT", "Page$2"), "UpdaView|grdAssesment"))
+        Dim found As String = PostBack("", GetPage(""), Fields("txtPatientID", patient, "btPatient", ""), "updPanel1|btPatient")
+        Dim answer As String = PostBack("", found, Fields("txtPatientID", patient, "__EVENTTARGET", "grdAssesment", "__EVENTARGUMENT", "Page$2"), "UpdaView|grdAssesment")
         Assert.Contains(">" & patient & "-1</td>", answer)
         Assert.DoesNotContain("No assessment Found", answer)
     End Sub
@@ -114,12 +114,12 @@ Public Class DoctorAssessmentTests
         Execute("INSERT IGNORE INTO ROOMCATEGORY VALUES ('RC1', 'General Ward'); INSERT IGNORE INTO HOSPITALSETTING VALUES ('H1', 'RC1')")
         Dim patient As String = NewPatient(New Date(1980, 5, 1))
         Dim query As String = "?pt_no=" & patient & "&HoCode=H1&DoCode=D7&Cmodule=WE"
-        Dim answer As String = Body(PostBack(query, GetPage(query), Fields("__EVENTTARGET", "BtnNew"), "updPanel1|BtnNew"))
+        Dim answer As String = PostBack(query, GetPage(query), Fields("__EVENTTARGET", "BtnNew"), "updPanel1|BtnNew")
         Assert.Contains("|pageRedirect||/PAssessment/Assessment.aspx?pt_no=" & patient & "&Flag=New&RomCat=RC1&RomCatName=General Ward&DoCode=D7&Cmodule=WE|", answer)
         ' An unknown hospital, or none at all, has no default room category.
         For Each hospital As String In {"&HoCode=NONE", ""}
             query = "?pt_no=" & patient & hospital
-            answer = Body(PostBack(query, GetPage(query), Fields("__EVENTTARGET", "BtnNew"), "updPanel1|BtnNew"))
+            answer = PostBack(query, GetPage(query), Fields("__EVENTTARGET", "BtnNew"), "updPanel1|BtnNew")
             Assert.Contains("|pageRedirect||/PAssessment/Assessment.aspx?pt_no=" & patient & "&Flag=New&RomCat=&DoCode=&Cmodule=|", answer)
         Next
     End Sub
@@ -133,8 +133,8 @@ Public Class DoctorAssessmentTests
         ' Newest first: row ctl02 is the pending one, ctl03 the completed one.
         For Each row In {("ctl02", "-P", "E", "IP-P"), ("ctl03", "-C", "V", "IP-C")}
             Dim image As String = "grdAssesment$" & row.Item1 & "$lknassesno"
-            Dim answer As String = Body(PostBack("?pt_no=" & patient & "&Mode=E", page, Fields(image & ".x", "5", image & ".y", "5"), "UpdaView|" & image))
-            Assert.Contains("|pageRedirect||/PAssessment/Assessment.aspx?PAssNo=" & PanCode(patient & row.Item2) & "&Mode=" & row.Item3 & "&IPNO=" & row.Item4 & "&Flag=New&Cmodule=|", answer)
+            Dim answer As String = PostBack("?pt_no=" & patient & "&Mode=E", page, Fields(image & ".x", "5", image & ".y", "5"), "UpdaView|" & image)
+            Assert.Contains("|pageRedirect||/PAssessment/Assessment.aspx?PAssNo=" & Execute("SELECT PAN_CODE FROM PASSESSMENT WHERE PAC_ASSMENTNO = @0", patient & row.Item2).ToString & "&Mode=" & row.Item3 & "&IPNO=" & row.Item4 & "&Flag=New&Cmodule=|", answer)
         Next
     End Sub
 End Class

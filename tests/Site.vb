@@ -15,9 +15,9 @@ Public Module Site
     ''' <summary>
     ''' Posts the page back as the script manager does, a partial postback of target
     ''' ("panel|control"): the hidden state fields of the last answer (a page or a partial update)
-    ''' and the given fields.
+    ''' and the given fields. Gives the text of the answer.
     ''' </summary>
-    Public Function PostBack(ByVal query As String, ByVal last As String, ByVal fields As Dictionary(Of String, String), ByVal target As String) As HttpResponseMessage
+    Public Function PostBack(ByVal query As String, ByVal last As String, ByVal fields As Dictionary(Of String, String), ByVal target As String) As String
         Dim form As New Dictionary(Of String, String) From {{"ScriptManager1", target}, {"__ASYNCPOST", "true"}}
         For Each m As Match In Regex.Matches(last, "name=""(__\w+)""[^>]*value=""([^""]*)""|\|hiddenField\|(__\w+)\|([^|]*)\|")
             form(m.Groups(1).Value & m.Groups(3).Value) = System.Web.HttpUtility.HtmlDecode(m.Groups(2).Value & m.Groups(4).Value)
@@ -27,24 +27,23 @@ Public Module Site
         Next
         Dim request As New HttpRequestMessage(HttpMethod.Post, PageUrl & query) With {.Content = New FormUrlEncodedContent(form)}
         request.Headers.Add("X-MicrosoftAjax", "Delta=true")
-        Return Client.SendAsync(request).Result
+        Return Client.SendAsync(request).Result.Content.ReadAsStringAsync().Result
     End Function
 
-    Public Function Body(ByVal response As HttpResponseMessage) As String
-        Return response.Content.ReadAsStringAsync().Result
-    End Function
-
-    Public Sub Execute(ByVal sql As String, ParamArray ByVal values As Object())
+    ''' <summary>
+    ''' Runs the SQL with values @0, @1, ... and gives the first value it selects, if any.
+    ''' </summary>
+    Public Function Execute(ByVal sql As String, ParamArray ByVal values As Object()) As Object
         Using connection As New MySqlConnection(ConnectionString)
             connection.Open()
             Using command As New MySqlCommand(sql, connection)
                 For i As Integer = 0 To values.Length - 1
                     command.Parameters.AddWithValue("@" & i, values(i))
                 Next
-                command.ExecuteNonQuery()
+                Return command.ExecuteScalar()
             End Using
         End Using
-    End Sub
+    End Function
 
     ''' <summary>
     ''' A new patient with a number of its own, and the rows that patients and assessments refer to.
@@ -65,14 +64,4 @@ Public Module Site
         Execute("INSERT INTO PASSESSMENT (PAC_ASSMENTNO, PT_NO, IP_NO, PAD_ADDDATE, PAD_ASMTDATE, DOC_CODE, RSC_CODE, INC_CODE, PAC_STATUS) " &
                 "VALUES (@0, @1, @2, @3, @3, 'D1', 'R1', 'I1', @4)", assessmentNo, patient, ipNo, added, status)
     End Sub
-
-    Public Function PanCode(ByVal assessmentNo As String) As String
-        Using connection As New MySqlConnection(ConnectionString)
-            connection.Open()
-            Using command As New MySqlCommand("SELECT PAN_CODE FROM PASSESSMENT WHERE PAC_ASSMENTNO = @0", connection)
-                command.Parameters.AddWithValue("@0", assessmentNo)
-                Return command.ExecuteScalar().ToString
-            End Using
-        End Using
-    End Function
 End Module
