@@ -13,6 +13,7 @@ Partial Public Class PAssessment_DoctorAssessment
             If IsNothing(Request("pt_no")) = False Then
                 If ptno.Trim.Length > 0 Then
                     txtPatientID.Disabled = True
+                    ptno = New PatientBLL().PatientNumberConvert(ptno)
                     SearchPatient(ptno)
                     txtPatientID.Value = ptno
                     FillGrid(ptno.Trim)

@@ -52,6 +52,10 @@ Public Class DoctorAssessmentTests
         Assert.Matches("(?s)>" & Today.AddDays(-10).ToString("dd-MM-yyyy") & "</td><td align=""right"">IP" & patient & "</td>.*Mr\. \. John Smith.*" &
                        ">" & patient & "-A</td><td align=""left"">5550100</td>.*Dr\. Jane Doe.*>Fever</td><td align=""left"">Self pay</td>.*>Completed</span>", page)
         Assert.DoesNotContain("ShowError('Warning'", page)
+        ' A short number lists the stored patient's assessments, and the box keeps the stored number.
+        page = GetPage("?pt_no=" & patient.TrimStart("0"c))
+        Assert.Contains("disabled=""disabled"" value=""" & patient & """", page)
+        Assert.Contains(">" & patient & "-A</td>", page)
     End Sub
 
     <Fact>
