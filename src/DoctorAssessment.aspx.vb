@@ -153,6 +153,7 @@ Partial Public Class PAssessment_DoctorAssessment
 
             Return True
         Catch ex As Exception
+            RunScript("ShowError('Warning','Failed to load patient ');", False)
             Return False
         End Try
     End Function
