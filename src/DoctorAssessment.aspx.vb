@@ -72,9 +72,9 @@ Partial Public Class PAssessment_DoctorAssessment
         End If
 
         If dtDefaultRoom.Rows.Count > 0 Then
-            Response.Redirect("Assessment.aspx?pt_no=" & txtPatientID.Value.Trim & "&Flag=New&RomCat=" & dtDefaultRoom.Rows(0)("MHC_DEFASSESSMENTROOMCATEGORY") & "&RomCatName=" & dtDefaultRoom.Rows(0)("rcc_desc") & "&DoCode=" & DoCode.Trim & "&Cmodule=" & Request("Cmodule") & "", True)
+            Response.Redirect("Assessment.aspx?pt_no=" & Server.UrlEncode(txtPatientID.Value.Trim) & "&Flag=New&RomCat=" & Server.UrlEncode(dtDefaultRoom.Rows(0)("MHC_DEFASSESSMENTROOMCATEGORY").ToString) & "&RomCatName=" & Server.UrlEncode(dtDefaultRoom.Rows(0)("rcc_desc").ToString) & "&DoCode=" & Server.UrlEncode(DoCode.Trim) & "&Cmodule=" & Server.UrlEncode(Request("Cmodule")) & "", True)
         Else
-            Response.Redirect("Assessment.aspx?pt_no=" & txtPatientID.Value.Trim & "&Flag=New&RomCat=&DoCode=" & DoCode.Trim & "&Cmodule=" & Request("Cmodule") & "", True)
+            Response.Redirect("Assessment.aspx?pt_no=" & Server.UrlEncode(txtPatientID.Value.Trim) & "&Flag=New&RomCat=&DoCode=" & Server.UrlEncode(DoCode.Trim) & "&Cmodule=" & Server.UrlEncode(Request("Cmodule")) & "", True)
         End If
 
     End Sub
@@ -96,7 +96,7 @@ Partial Public Class PAssessment_DoctorAssessment
             ElseIf lblstatus.Text = "Completed" Then
                 modeM = "V"
             End If
-            Response.Redirect("Assessment.aspx?PAssNo=" & Assno & "&Mode=" & modeM & "&IPNO=" & Ipno & "&Flag=New&Cmodule=" & Request("Cmodule") & "")
+            Response.Redirect("Assessment.aspx?PAssNo=" & Server.UrlEncode(Assno) & "&Mode=" & modeM & "&IPNO=" & Server.UrlEncode(Ipno) & "&Flag=New&Cmodule=" & Server.UrlEncode(Request("Cmodule")) & "")
         End If
     End Sub
 

@@ -115,11 +115,11 @@ Public Class DoctorAssessmentTests
 
     <Fact>
     Public Sub Job5_NewAssessment_RedirectsWithTheHospitalsDefaultRoomCategory()
-        Execute("INSERT IGNORE INTO ROOMCATEGORY VALUES ('RC1', 'General Ward'); INSERT IGNORE INTO HOSPITALSETTING VALUES ('H1', 'RC1')")
+        Execute("INSERT IGNORE INTO ROOMCATEGORY VALUES ('RC2', 'ICU & HDU'); INSERT IGNORE INTO HOSPITALSETTING VALUES ('H2', 'RC2')")
         Dim patient As String = NewPatient(New Date(1980, 5, 1))
-        Dim query As String = "?pt_no=" & patient & "&HoCode=H1&DoCode=D7&Cmodule=WE"
+        Dim query As String = "?pt_no=" & patient & "&HoCode=H2&DoCode=D7&Cmodule=WE"
         Dim answer As String = PostBack(query, GetPage(query), Fields("__EVENTTARGET", "BtnNew"), "updPanel1|BtnNew")
-        Assert.Contains("|pageRedirect||/PAssessment/Assessment.aspx?pt_no=" & patient & "&Flag=New&RomCat=RC1&RomCatName=General Ward&DoCode=D7&Cmodule=WE|", answer)
+        Assert.Contains("|pageRedirect||/PAssessment/Assessment.aspx?pt_no=" & patient & "&Flag=New&RomCat=RC2&RomCatName=ICU+%26+HDU&DoCode=D7&Cmodule=WE|", answer)
         ' An unknown hospital, or none at all, has no default room category.
         For Each hospital As String In {"&HoCode=NONE", ""}
             query = "?pt_no=" & patient & hospital
