@@ -436,7 +436,6 @@ Partial Public Class passessment_doctorassessment_aspx
 
     Public Sub __DataBinding__control20(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim target As HiddenField = CType(sender, HiddenField)
-        Dim dataItemContainer As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         ' Holds PAN_CODE for the row so a postback can read it back through the row by the ID
         ' hidassesmentno. A DBNull value becomes an empty string.
         target.Value = System.Convert.ToString(Me.Eval("PAN_CODE"), CultureInfo.CurrentCulture)
@@ -554,10 +553,9 @@ Partial Public Class passessment_doctorassessment_aspx
 
     Public Sub __DataBinding__control30(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim target As Label = CType(sender, Label)
-        Dim dataItemContainer As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         ' Produces "<SAC_DESC> . <PTC_PTNAME>", e.g. A and B give "A . B". The separator is always
         ' written, even when the first part is empty.
-        target.Text = System.Convert.ToString(Me.Eval("SAC_DESC") & " . " & Me.Eval("PTC_PTNAME"), CultureInfo.CurrentCulture)
+        target.Text = Me.Eval("SAC_DESC") & " . " & Me.Eval("PTC_PTNAME")
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -623,9 +621,8 @@ Partial Public Class passessment_doctorassessment_aspx
 
     Public Sub __DataBinding__control37(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim target As Label = CType(sender, Label)
-        Dim dataItemContainer As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         ' The "Dr. " prefix is written whatever DOC_NAME holds.
-        target.Text = System.Convert.ToString("Dr. " & Me.Eval("DOC_NAME"), CultureInfo.CurrentCulture)
+        target.Text = "Dr. " & Me.Eval("DOC_NAME")
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -691,7 +688,6 @@ Partial Public Class passessment_doctorassessment_aspx
 
     Public Sub __DataBinding__control44(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim target As Label = CType(sender, Label)
-        Dim dataItemContainer As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         ' The status text is shown exactly as Pstatus holds it; no mapping is applied here.
         target.Text = System.Convert.ToString(Me.Eval("Pstatus"), CultureInfo.CurrentCulture)
     End Sub
@@ -707,7 +703,6 @@ Partial Public Class passessment_doctorassessment_aspx
 
     Public Sub __DataBinding__control45(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim target As HiddenField = CType(sender, HiddenField)
-        Dim dataItemContainer As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         ' Keeps IP_NO in the status cell as well, so a postback can read it from the row by the ID
         ' hidIPNO.
         target.Value = System.Convert.ToString(Me.Eval("IP_NO"), CultureInfo.CurrentCulture)
