@@ -162,7 +162,7 @@ Partial Public Class PAssessment_DoctorAssessment
         If addScriptTag Then
             Script = "$(document).ready(function() {   " & Script & "});"
         End If
-        ScriptManager.RegisterClientScriptBlock(Me, Me.[GetType](), DateTime.Now.ToString("yyyyMMddHHmmss") & Rnd(1500), Script, True)
+        ScriptManager.RegisterClientScriptBlock(Me, Me.GetType(), DateTime.Now.ToString("yyyyMMddHHmmss") & Rnd(1500), Script, True)
     End Sub
 
     Protected Sub grdAssesment_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles grdAssesment.PageIndexChanging
