@@ -206,8 +206,7 @@ Partial Public Class passessment_doctorassessment_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControlhidRoomRate() As HtmlInputHidden
-        ' Set from server code and posted back with the form; its content is not used anywhere in
-        ' this class.
+        ' Posted back with the form; nothing in this page sets or reads its value.
         Dim hidden As New HtmlInputHidden()
         Me.hidRoomRate = hidden
         hidden.TemplateControl = Me
