@@ -1,6 +1,6 @@
 ''' <summary>
-''' The six jobs of the Doctor Assessment page, through the page as the start command serves it,
-''' each with rows of its own; then the rules that they rest on.
+''' What the Doctor Assessment page does, through the page as the start command serves it, each
+''' test with rows of its own.
 ''' </summary>
 Public Class DoctorAssessmentTests
 
@@ -21,7 +21,7 @@ Public Class DoctorAssessmentTests
     End Function
 
     <Fact>
-    Public Sub Job1_OpenAfterASave_ShowsTheWholeMarkupHidesPatientTypeAndSaysSaved()
+    Public Sub OpenAfterASave_ShowsTheWholeMarkupHidesPatientTypeAndSaysSaved()
         Dim page As String = GetPage("?Cmodule=WE&DataMode=SaveProcess")
         ' Each part must land where its slot of the string resource ends: a slot of the wrong size
         ' breaks one of these joins.
@@ -42,7 +42,7 @@ Public Class DoctorAssessmentTests
     End Sub
 
     <Fact>
-    Public Sub Job2_OpenWithAPatientNumber_FillsTheHeaderAndTheList()
+    Public Sub OpenWithAPatientNumber_FillsTheHeaderAndTheList()
         ' Born thirty years ago tomorrow: still 29.
         Dim patient As String = NewPatient(Today.AddYears(-30).AddDays(1))
         AddAssessment(patient, patient & "-A", "IP" & patient, Today.AddDays(-10), "C")
@@ -59,7 +59,7 @@ Public Class DoctorAssessmentTests
     End Sub
 
     <Fact>
-    Public Sub Job2_AnUnknownNumberOrAPatientWithoutAssessments_IsSaidSo()
+    Public Sub AnUnknownNumberOrAPatientWithoutAssessments_IsSaidSo()
         Assert.Contains("ShowError('Warning','No Patient Found in given Patient No.');", GetPage("?pt_no=0000000001"))
         Dim page As String = GetPage("?pt_no=" & NewPatient(New Date(1980, 5, 1)))
         Assert.Contains("ShowError('Warning','No assessment Found ');", page)
@@ -67,7 +67,7 @@ Public Class DoctorAssessmentTests
     End Sub
 
     <Fact>
-    Public Sub Job2_PatientConformation_OnlyForAnAssessmentAddedTodayAndNotInModeE()
+    Public Sub PatientConformation_OnlyForAnAssessmentAddedTodayAndNotInModeE()
         Dim patient As String = NewPatient(New Date(1980, 5, 1))
         AddAssessment(patient, patient & "-A", "", Today.AddDays(-1), "P")
         Assert.DoesNotContain("PatientConformation();", GetPage("?pt_no=" & patient))
@@ -77,7 +77,7 @@ Public Class DoctorAssessmentTests
     End Sub
 
     <Fact>
-    Public Sub Job3_ATypedShortNumber_FindsTheStoredPatient_AndAnEmptyBoxIsWarned()
+    Public Sub ATypedShortNumber_FindsTheStoredPatient_AndAnEmptyBoxIsWarned()
         Dim patient As String = NewPatient(New Date(1980, 5, 1))
         AddAssessment(patient, patient & "-A", "", Today.AddDays(-3), "P")
         Dim answer As String = PostBack("", GetPage(""), Fields("txtPatientID", patient.TrimStart("0"c), "btPatient", ""), "updPanel1|btPatient")
@@ -89,7 +89,7 @@ Public Class DoctorAssessmentTests
     End Sub
 
     <Fact>
-    Public Sub Job3_ATypedNumberReachesTheQueryAsAValue()
+    Public Sub ATypedNumberReachesTheQueryAsAValue()
         NewPatient(New Date(1980, 5, 1))
         Dim answer As String = PostBack("", GetPage(""), Fields("txtPatientID", "1' OR '1'='1", "btPatient", ""), "updPanel1|btPatient")
         Assert.Contains("ShowError('Warning','No Patient Found in given Patient No.');", answer)
@@ -97,7 +97,7 @@ Public Class DoctorAssessmentTests
     End Sub
 
     <Fact>
-    Public Sub Job4_PageTwoOfElevenAssessments_ListsTheEleventh()
+    Public Sub PageTwoOfElevenAssessments_ListsTheEleventh()
         Dim patient As String = PatientWithElevenAssessments()
         Dim answer As String = PostBack("?pt_no=" & patient, GetPage("?pt_no=" & patient), Fields("__EVENTTARGET", "grdAssesment", "__EVENTARGUMENT", "Page$2"), "UpdaView|grdAssesment")
         Assert.Contains(">" & patient & "-1</td>", answer)
@@ -105,7 +105,7 @@ Public Class DoctorAssessmentTests
     End Sub
 
     <Fact>
-    Public Sub Job4_PagingAfterATypedSearch_ListsTheSamePatient()
+    Public Sub PagingAfterATypedSearch_ListsTheSamePatient()
         Dim patient As String = PatientWithElevenAssessments()
         Dim found As String = PostBack("", GetPage(""), Fields("txtPatientID", patient, "btPatient", ""), "updPanel1|btPatient")
         Dim answer As String = PostBack("", found, Fields("txtPatientID", patient, "__EVENTTARGET", "grdAssesment", "__EVENTARGUMENT", "Page$2"), "UpdaView|grdAssesment")
@@ -114,7 +114,7 @@ Public Class DoctorAssessmentTests
     End Sub
 
     <Fact>
-    Public Sub Job5_NewAssessment_RedirectsWithTheHospitalsDefaultRoomCategory()
+    Public Sub NewAssessment_RedirectsWithTheHospitalsDefaultRoomCategory()
         Execute("INSERT IGNORE INTO ROOMCATEGORY VALUES ('RC2', 'ICU & HDU'); INSERT IGNORE INTO HOSPITALSETTING VALUES ('H2', 'RC2')")
         Dim patient As String = NewPatient(New Date(1980, 5, 1))
         Dim query As String = "?pt_no=" & patient & "&HoCode=H2&DoCode=D7&Cmodule=WE"
@@ -129,7 +129,7 @@ Public Class DoctorAssessmentTests
     End Sub
 
     <Fact>
-    Public Sub Job6_ARowsEditImage_OpensThePendingForEditAndTheCompletedForView()
+    Public Sub ARowsEditImage_OpensThePendingForEditAndTheCompletedForView()
         Dim patient As String = NewPatient(New Date(1980, 5, 1))
         AddAssessment(patient, patient & "-P", "IP-P", Today.AddDays(-1), "P")
         AddAssessment(patient, patient & "-C", "IP-C", Today.AddDays(-2), "C")
