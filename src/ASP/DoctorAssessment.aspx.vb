@@ -749,8 +749,6 @@ Partial Public Class passessment_doctorassessment_aspx
         ' shifts every later Cells(n).
         Dim editField As TemplateField = Me.__BuildControl__control17()
         __ctrl.Add(editField)
-        Dim insuranceField As BoundField
-        Dim statusField As TemplateField
         Dim serialField As TemplateField = Me.__BuildControl__control23()
         __ctrl.Add(serialField)
         Dim dateField As BoundField = Me.__BuildControl__control26()
@@ -767,9 +765,9 @@ Partial Public Class passessment_doctorassessment_aspx
         __ctrl.Add(doctorField)
         Dim reasonField As BoundField = Me.__BuildControl__control40()
         __ctrl.Add(reasonField)
-        insuranceField = Me.__BuildControl__control41()
+        Dim insuranceField As BoundField = Me.__BuildControl__control41()
         __ctrl.Add(insuranceField)
-        statusField = Me.__BuildControl__control42()
+        Dim statusField As TemplateField = Me.__BuildControl__control42()
         __ctrl.Add(statusField)
     End Sub
 
